@@ -1,0 +1,33 @@
+Public Class StartTests
+
+    <Fact>
+    Sub StartsAtTheSavedViewLevel()
+        Dim normal = Start(0)
+        Dim normalSize = normal.Size
+        normal.Dispose()
+        Dim f = Start(2)
+        Assert.True(f.Width > normalSize.Width AndAlso f.Height > normalSize.Height)
+        Assert.Equal("Text Formatter", f.Text)
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Sub AboutOpensAtTheMainWindowsZoom()
+        Dim f = Start()
+        Dim sizes As New List(Of Size)
+        For Each level In {f.NormalToolStripMenuItem, f.LargerToolStripMenuItem}
+            level.PerformClick()
+            Assert.Equal("About Text Formatter", Click(f.AboutToolStripMenuItem,
+                Sub(ab)
+                    Dim a = CType(ab, About)
+                    Assert.Equal("Version " & Application.ProductVersion, a.Label2.Text)
+                    Assert.Equal("© Contoso", a.Label3.Text)
+                    sizes.Add(a.Size)
+                    a.Button1.PerformClick()
+                End Sub))
+        Next
+        Assert.True(sizes(1).Width > sizes(0).Width AndAlso sizes(1).Height > sizes(0).Height)
+        f.Dispose()
+    End Sub
+
+End Class
