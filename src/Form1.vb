@@ -201,6 +201,7 @@ Public Class Form1
         Next
         Button1.Enabled = False
         editmode = True
+        undo.Add(TextBox1.Text)
         ' The first formatted line becomes the suggested file name for Save.
         savename = nL(0).ToString.TrimEnd(" "c)
     End Sub
@@ -209,7 +210,7 @@ Public Class Form1
         ' txt1 and txt2 are taken before SelectedText changes, so they still bracket the original
         ' selection.
         Dim txt1 As String = TextBox1.Text.Substring(0, TextBox1.SelectionStart)
-        Dim txt2 As String = TextBox1.Text.Substring(TextBox1.SelectionStart + TextBox1.SelectionLength)
+        Dim txt2 As String = TextBox1.Text.Substring(TextBox1.SelectionStart + TextBox1.SelectedText.Length)
         If Not TextBox1.SelectedText.EndsWith(ControlChars.CrLf) Then TextBox1.SelectedText &= ControlChars.CrLf
         lines = TextBox1.SelectedText.Split(ControlChars.Cr)
         If lines.Length Mod CInt(TextBox2.Text) > 0 Then
@@ -235,6 +236,7 @@ Public Class Form1
         TextBox1.Text &= txt2
         Button1.Enabled = False
         editmode = True
+        undo.Add(TextBox1.Text)
     End Sub
 
     Private Sub FormatHead_Button(ByVal sender As Object, ByVal e As EventArgs) Handles Button7.Click
@@ -263,6 +265,7 @@ Public Class Form1
         Next
         Button1.Enabled = False
         editmode = True
+        undo.Add(TextBox1.Text)
     End Sub
 
     ''' <summary>
@@ -479,6 +482,7 @@ Public Class Form1
 
 
     Private Sub CutToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CutToolStripMenuItem.Click
+        Clipboard.SetDataObject(TextBox1.SelectedText)
         TextBox1.SelectedText = ""
     End Sub
 

@@ -16,6 +16,31 @@ Module Ui
         Return f
     End Function
 
+    ''' <summary>A shown Form1 with text read from a .txt file through File > Open.</summary>
+    Function Open(text As String) As Form1
+        Dim f = Start()
+        Dim song = Path.Combine(Path.GetTempPath(), "song.txt")
+        File.WriteAllText(song, text)
+        Click(f.OpenToolStripMenuItem, Sub(d) Choose(d, song))
+        Return f
+    End Function
+
+    ''' <summary>
+    ''' Answers an Open or Save dialog: Mono's file dialog is a form whose file name box is the
+    ''' ComboBox that can be typed in (the filter box is a drop-down list).
+    ''' </summary>
+    Sub Choose(dialog As Form, file As String)
+        Dim boxes As New Stack(Of Control)(dialog.Controls.Cast(Of Control))
+        While boxes.Count > 0
+            Dim c = boxes.Pop()
+            If TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then c.Text = file
+            For Each child As Control In c.Controls
+                boxes.Push(child)
+            Next
+        End While
+        CType(dialog.AcceptButton, Button).PerformClick()
+    End Sub
+
     Function SavedLevel() As String
         Return File.ReadAllText(iniFile)
     End Function

@@ -1,0 +1,114 @@
+''' <summary>The formatting and editing jobs, through the window's own buttons and menu items.</summary>
+Public Class FormatTests
+
+    ''' <summary>Lines joined as the editor holds them, each ended by CrLf.</summary>
+    Shared Function Text(ParamArray lines As String()) As String
+        Return String.Join(vbCrLf, lines) & vbCrLf
+    End Function
+
+    ' Three header lines, then groups of three tied lines: chord, text and a blank.
+    Shared ReadOnly Head As String() = {"Amazing Grace, words by John Newton, 1779", "Traditional", "Key of G"}
+    Shared ReadOnly Pair As String() = {"G              G7          C         G", "Amazing grace, how sweet the sound that saved a wretch"}
+    Shared ReadOnly Song As String = Text(Head(0), Head(1), Head(2), Pair(0), Pair(1), "", "G        D", "I once was lost")
+    Shared ReadOnly WrappedHead As String = Text("Amazing Grace, words by John Newton,", "1779", Head(1), Head(2))
+    Shared ReadOnly WrappedPair As String = Text("G              G7          C", "Amazing grace, how sweet the sound", "  G", "that saved a wretch")
+
+    <Fact>
+    Sub FormatAllWrapsHeaderAndPairsKeepingChordsOverTheirSyllables()
+        Dim f = Open(Song)
+        f.CheckBox1.Checked = True
+        Assert.Null(Click(f.Button1))
+        Assert.Equal(Text("Amazing Grace, words by John Newton,", "1779", Head(1), Head(2),
+            "G              G7          C", "Amazing grace, how sweet the sound", "", "  G", "that saved a wretch", "",
+            "G        D", "I once was lost", ""), f.TextBox1.Text)
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Sub FormatAllRefusesALineCountThatDoesNotFit()
+        Dim f = Open(Song & vbCrLf)
+        Dim before = f.TextBox1.Text
+        Assert.Equal("Format Error", Click(f.Button1))
+        Assert.Equal(before, f.TextBox1.Text)
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Sub FormatSelectionChangesOnlyTheSelectedPair()
+        Dim f = Open(Song)
+        f.TextBox1.Select(Song.IndexOf(Pair(0)), Text(Pair).Length)
+        Assert.Null(Click(f.Button6))
+        Assert.Equal(Song.Replace(Text(Pair), WrappedPair), f.TextBox1.Text)
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Sub FormatSelectionRefusesAPartOfALine()
+        Dim f = Open(Song)
+        Dim before = f.TextBox1.Text
+        f.TextBox1.Select(0, 7)
+        Assert.Equal("Selection Error", Click(f.Button6))
+        Assert.Equal(before, f.TextBox1.Text)
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Sub FormatHeadWrapsOnlyTheHeader()
+        Dim f = Open(Song)
+        Assert.Null(Click(f.Button7))
+        Assert.Equal(Song.Replace(Text(Head), WrappedHead).TrimEnd(), f.TextBox1.Text.TrimEnd())
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Sub ClearEmptiesTheEditorAndStopsTheChordButtons()
+        Dim f = Open(Song)
+        f.Button4.PerformClick()
+        Assert.Equal("", f.TextBox1.Text)
+        Assert.False(f.Button8.Enabled)
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Sub UndoStepsBackOverTypingAndAFormat()
+        Dim f = Open(Song)
+        f.Button1.PerformClick()
+        Dim formatted = f.TextBox1.Text
+        f.TextBox1.AppendText("x")
+        f.Button5.PerformClick()
+        Assert.Equal(formatted, f.TextBox1.Text)
+        f.Button5.PerformClick()
+        Assert.Equal(Song, f.TextBox1.Text)
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Sub UndoTakesBackAChordMove()
+        Dim f = Open(Song)
+        f.Button8.PerformClick()
+        f.Button13.PerformClick()
+        Assert.NotEqual(Song, f.TextBox1.Text)
+        f.Button5.PerformClick()
+        Assert.Equal(Song, f.TextBox1.Text)
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Sub EditMenuGoesThroughTheClipboard()
+        Dim f = Open(Song)
+        Clipboard.SetText("old")
+        f.TextBox1.Select(0, 8)
+        f.CopyToolStripMenuItem.PerformClick()
+        Assert.Equal("Amazing ", Clipboard.GetText())
+        f.TextBox1.Select(8, 5)
+        f.CutToolStripMenuItem.PerformClick()
+        Assert.Equal("Amazing , words", f.TextBox1.Text.Substring(0, 15))
+        f.TextBox1.Select(0, 0)
+        f.PasteToolStripMenuItem.PerformClick()
+        Assert.Equal("GraceAmazing , words", f.TextBox1.Text.Substring(0, 20))
+        f.SelectAllToolStripMenuItem.PerformClick()
+        Assert.Equal(f.TextBox1.Text, f.TextBox1.SelectedText)
+        f.Dispose()
+    End Sub
+
+End Class
