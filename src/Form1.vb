@@ -704,8 +704,9 @@ Public Class Form1
         Next
         ' With off = 0 the line keeps its length: the chord lands at index + 1 and its old span
         ' becomes blanks. E.g. b = 6, lgd1 = 2, index = 2: 3 kept chars, the chord, 1 gap, 2
-        ' blanks, then the line from column 8.
-        lines(a) = lines(a).Substring(0, index + 1) & chord & s2 & s1 & _
+        ' blanks, then the line from column 8. A move shorter than the chord overlaps its old
+        ' span, so the blanks are cut to the b + off - index - 1 columns up to the kept rest.
+        lines(a) = lines(a).Substring(0, index + 1) & chord & (s2 & s1).Substring(0, b + off - index - 1) & _
         lines(a).Substring(b + lgd1 + off)
         TextBox1.Clear()
         For j As Integer = 0 To a - 1

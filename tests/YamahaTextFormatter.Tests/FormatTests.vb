@@ -1,15 +1,6 @@
 ''' <summary>The formatting and editing jobs, through the window's own buttons and menu items.</summary>
 Public Class FormatTests
 
-    ''' <summary>Lines joined as the editor holds them, each ended by CrLf.</summary>
-    Shared Function Text(ParamArray lines As String()) As String
-        Return String.Join(vbCrLf, lines) & vbCrLf
-    End Function
-
-    ' Three header lines, then groups of three tied lines: chord, text and a blank.
-    Shared ReadOnly Head As String() = {"Amazing Grace, words by John Newton, 1779", "Traditional", "Key of G"}
-    Shared ReadOnly Pair As String() = {"G              G7          C         G", "Amazing grace, how sweet the sound that saved a wretch"}
-    Shared ReadOnly Song As String = Text(Head(0), Head(1), Head(2), Pair(0), Pair(1), "", "G        D", "I once was lost")
     Shared ReadOnly WrappedHead As String = Text("Amazing Grace, words by John Newton,", "1779", Head(1), Head(2))
     Shared ReadOnly WrappedPair As String = Text("G              G7          C", "Amazing grace, how sweet the sound", "  G", "that saved a wretch")
 
