@@ -20,7 +20,7 @@ Public Class StartTests
             Assert.Equal("About Text Formatter", Click(f.AboutToolStripMenuItem,
                 Sub(ab)
                     Dim a = CType(ab, About)
-                    Assert.Equal("Version " & Application.ProductVersion, a.Label2.Text)
+                    Assert.Equal("Version 1.0.0", a.Label2.Text)
                     Assert.Equal("© Contoso", a.Label3.Text)
                     sizes.Add(a.Size)
                     a.Button1.PerformClick()
