@@ -9,8 +9,7 @@ Public Class FormatTests
         Dim f = Open(Song)
         f.CheckBox1.Checked = True
         Assert.Null(Click(f.Button1))
-        Assert.Equal(Text("Amazing Grace, words by John Newton,", "1779", Head(1), Head(2),
-            "G              G7          C", "Amazing grace, how sweet the sound", "", "  G", "that saved a wretch", "",
+        Assert.Equal(WrappedHead & Text("G              G7          C", "Amazing grace, how sweet the sound", "", "  G", "that saved a wretch", "",
             "G        D", "I once was lost", ""), f.TextBox1.Text)
         f.Dispose()
     End Sub
