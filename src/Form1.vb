@@ -732,8 +732,9 @@ Public Class Form1
     Private Sub moveForward_Button(ByVal sender As Object, ByVal e As EventArgs) Handles Button13.Click
         Dim stop1 As Integer
         ' Finds the first word start in the line below after the chord's start column, or the
-        ' first column past that line's end; stop1 stays 0 if none.
-        For j As Integer = b + 1 To lines(a).Length - 2
+        ' first column past that line's end, scanning to the end of the longer of the two lines,
+        ' so the last chord of a shorter chord line still finds one; stop1 stays 0 if none.
+        For j As Integer = b + 1 To Math.Max(lines(a).Length, lines(a + 1).Length) - 2
             If j > lines(a + 1).Length - 2 Then
                 stop1 = j
                 Exit For

@@ -92,6 +92,12 @@ Public Class WindowTests
         f.Button9.PerformClick()
         Assert.Equal("G G7                            C         G", chordLine())
         Assert.False(f.Button9.Enabled OrElse f.Button10.Enabled)
+        ' The last chord of the line, over the "v" of "saved", snaps to the next word start "a",
+        ' though the chord line ends before it.
+        f.Button8.PerformClick()
+        f.Button8.PerformClick()
+        f.Button13.PerformClick()
+        Assert.Equal("G G7                            C             G", chordLine())
         f.Dispose()
     End Sub
 
