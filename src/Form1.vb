@@ -81,7 +81,7 @@ Public Class Form1
         Dim oldFile As New FileInfo( _
             System.Environment.GetFolderPath(System.Environment.SpecialFolder.ApplicationData) _
             & "\MusicFinderFileManagerData.ini")
-        If oldFile.Exists Then
+        If oldFile.Exists And Not File.Exists(userFileName) Then
             oldFile.MoveTo(userFileName)
         End If
 

@@ -5,7 +5,12 @@ Public Class StartTests
         Dim normal = Start(0)
         Dim normalSize = normal.Size
         normal.Dispose()
+        ' A settings file left under the old name beside the new one is not moved over it, and
+        ' the new one's level wins.
+        Dim oldFile = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "MusicFinderFileManagerData.ini")
+        File.WriteAllText(oldFile, "0")
         Dim f = Start(2)
+        File.Delete(oldFile)
         Assert.True(f.Width > normalSize.Width AndAlso f.Height > normalSize.Height)
         Assert.Equal("Text Formatter", f.Text)
         f.Dispose()
