@@ -211,14 +211,19 @@ Public Class Form1
         ' selection.
         Dim txt1 As String = TextBox1.Text.Substring(0, TextBox1.SelectionStart)
         Dim txt2 As String = TextBox1.Text.Substring(TextBox1.SelectionStart + TextBox1.SelectedText.Length)
+        Dim before As String = TextBox1.Text
         If Not TextBox1.SelectedText.EndsWith(ControlChars.CrLf) Then TextBox1.SelectedText &= ControlChars.CrLf
+        ' Setting SelectedText leaves the caret after it, so the lines with their break are
+        ' selected again to be split.
+        TextBox1.Select(txt1.Length, TextBox1.Text.Length - txt1.Length - txt2.Length)
         lines = TextBox1.SelectedText.Split(ControlChars.Cr)
         If lines.Length Mod CInt(TextBox2.Text) > 0 Then
             MessageBox.Show("Make sure to select a multiplum of " _
              & CInt(TextBox2.Text) & " Lines of the Text," & ControlChars.CrLf _
              & "starting with the first Line of a Chord/Text Line pair!", "Selection Error")
-            Undo_Button(Nothing, Nothing)
-            Undo_Button(Nothing, Nothing)
+            ' Only the added break is taken back, so earlier edits and formats stay.
+            If TextBox1.Text <> before Then Undo_Button(Nothing, Nothing)
+            If TextBox1.Text <> before Then Undo_Button(Nothing, Nothing)
             Exit Sub
         End If
         Dim nL As ArrayList = Nothing

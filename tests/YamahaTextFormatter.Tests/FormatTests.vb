@@ -30,6 +30,13 @@ Public Class FormatTests
         Assert.Null(Click(f.Button6))
         Assert.Equal(Song.Replace(Text(Pair), WrappedPair), f.TextBox1.Text)
         f.Dispose()
+        ' A selection that stops before the text line's break gets one added, and the break after
+        ' it stays.
+        f = Open(Song)
+        f.TextBox1.Select(Song.IndexOf(Pair(0)), Text(Pair).Length - 2)
+        Assert.Null(Click(f.Button6))
+        Assert.Equal(Song.Replace(Text(Pair), WrappedPair & vbCrLf), f.TextBox1.Text)
+        f.Dispose()
     End Sub
 
     <Fact>
@@ -39,6 +46,14 @@ Public Class FormatTests
         f.TextBox1.Select(0, 7)
         Assert.Equal("Selection Error", Click(f.Button6))
         Assert.Equal(before, f.TextBox1.Text)
+        ' A refused selection, with or without its line break, keeps the format before it.
+        f.Button1.PerformClick()
+        before = f.TextBox1.Text
+        For Each length In {7, before.IndexOf(vbCrLf) + 2}
+            f.TextBox1.Select(0, length)
+            Assert.Equal("Selection Error", Click(f.Button6))
+            Assert.Equal(before, f.TextBox1.Text)
+        Next
         f.Dispose()
     End Sub
 
