@@ -682,9 +682,9 @@ Public Class Form1
 
     Private Sub moveBack1_Button(ByVal sender As Object, ByVal e As EventArgs) Handles Button10.Click
         ' Target is one column left: moveBack puts the chord at n + 1 = b - 1, and the two cells
-        ' before the chord must be blank.
+        ' before the chord must be blank; a chord at the line's start (n below 0) has none.
         Dim n As Integer = b - 2
-        If lines(a).Chars(n + 1) <> " " Or lines(a).Chars(n) <> " " Then
+        If n < 0 OrElse lines(a).Chars(n + 1) <> " " OrElse lines(a).Chars(n) <> " " Then
             Button10.Enabled = False
         Else
             moveBack(n, True)

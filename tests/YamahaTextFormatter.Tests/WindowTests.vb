@@ -75,9 +75,13 @@ Public Class WindowTests
     <Fact>
     Sub ChordMovesSnapToWordStartsOrStepOneColumnAndNeverOverwriteAChord()
         Dim f = Open(Song)
-        f.Button8.PerformClick()
-        f.Button8.PerformClick()
         Dim chordLine = Function() f.TextBox1.Lines(3)
+        ' The first chord stands at the line's first column, so < 1 has nowhere to go.
+        f.Button8.PerformClick()
+        f.Button10.PerformClick()
+        Assert.False(f.Button10.Enabled)
+        Assert.Equal(Pair(0), chordLine())
+        f.Button8.PerformClick()
         f.Button13.PerformClick()
         Assert.Equal("G                  G7          C         G", chordLine())
         f.Button14.PerformClick()
