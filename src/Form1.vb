@@ -721,7 +721,7 @@ Public Class Form1
         For j As Integer = a + 1 To lines.Length - 1
             TextBox1.Text &= clean(lines(j)) & ControlChars.CrLf
         Next
-        TextBox1.Text = TextBox1.Text.TrimEnd(ControlChars.Cr, ControlChars.NullChar)
+        TextBox1.Text = TextBox1.Text.TrimEnd(ControlChars.Cr, ControlChars.Lf, ControlChars.NullChar)
         editmode = True
         undo.Add(TextBox1.Text)
         editmode = False
@@ -781,7 +781,7 @@ Public Class Form1
         For l As Integer = a + 1 To lines.Length - 1
             TextBox1.Text &= clean(lines(l)) & ControlChars.CrLf
         Next
-        TextBox1.Text = TextBox1.Text.TrimEnd(ControlChars.Cr, ControlChars.NullChar)
+        TextBox1.Text = TextBox1.Text.TrimEnd(ControlChars.Cr, ControlChars.Lf, ControlChars.NullChar)
         editmode = True
         undo.Add(TextBox1.Text)
         editmode = False
