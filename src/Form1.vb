@@ -266,7 +266,7 @@ Public Class Form1
         Next
         For k As Integer = startLine To lines.Length - 1
             lines(k) = clean(lines(k))
-            TextBox1.Text &= lines(k).ToString.TrimEnd(" "c) & ControlChars.CrLf
+            TextBox1.Text &= lines(k).TrimEnd(" "c) & ControlChars.CrLf
         Next
         Button1.Enabled = False
         editmode = True
@@ -865,27 +865,27 @@ Public Class Form1
     End Sub
 
     Private Sub LargeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LargeToolStripMenuItem.Click
-        f = 1.0F * step_f
+        f = step_f
         mainScale(f, 1)
     End Sub
 
     Private Sub LargerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LargerToolStripMenuItem.Click
-        f = 1.0F * step_f * step_f
+        f = step_f * step_f
         mainScale(f, 2)
     End Sub
 
     Private Sub LargestToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LargestToolStripMenuItem.Click
-        f = 1.0F * step_f * step_f * step_f
+        f = step_f * step_f * step_f
         mainScale(f, 3)
     End Sub
 
     Private Sub EvenLargerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EvenLargerToolStripMenuItem.Click
-        f = 1.0F * step_f * step_f * step_f * step_f
+        f = step_f * step_f * step_f * step_f
         mainScale(f, 4)
     End Sub
 
     Private Sub SuperLargeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SuperLargeToolStripMenuItem.Click
-        f = 1.0F * step_f * step_f * step_f * step_f * step_f
+        f = step_f * step_f * step_f * step_f * step_f
         mainScale(f, 5)
     End Sub
 
