@@ -253,7 +253,7 @@ Public Class Form1
         For j As Integer = 0 To startLine - 1
             lines2(j) = lines(j)
         Next
-        Dim nL As ArrayList = format(lines2, 0)
+        Dim nL As ArrayList = Nothing
         If Not format(lines2, 0) Is Nothing Then
             nL = format(lines2, 0)
         Else
